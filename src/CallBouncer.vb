@@ -491,7 +491,7 @@ Public Class CallBouncer
 
                         ' Normalized with the same upper-case, trim and strip steps as a typed key
                         ' in MNUSaveReg_Click, so the two compare alike.
-                        DEMOSTRING = readnumber.ToUpper
+                        DEMOSTRING = UCase(readnumber)
                         DEMOSTRING = strip(Trim(DEMOSTRING))
                         If DEMOSTRING = "4711" Then
                             DEMO = False
