@@ -181,6 +181,7 @@
         '
         'ComboBox1
         '
+        Me.ComboBox1.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.ComboBox1.Font = New System.Drawing.Font("Segoe Condensed", 8.0!, System.Drawing.FontStyle.Regular)
         Me.ComboBox1.Items.Add("Select from Outlook")
         Me.ComboBox1.Items.Add("Empty Slot 1")
