@@ -85,15 +85,13 @@ Public Class CallBouncer
             End If
 
 
-            ' BounceCall runs Cleanup, which resets all six bounce boxes to black on white. The
-            ' first slot is coloured before the call, so its highlight is cleared at once. The
-            ' other slots are coloured after the call and keep their highlight until the next
-            ' bounce.
+            ' BounceCall runs Cleanup, which resets all six bounce boxes to black on white, so
+            ' each slot is coloured after the call and keeps its highlight until the next bounce.
             If (SystemState.PhoneIncomingCall) Then
                 If strip(incomming) = strip(TextIgnore1.Text) Then
+                    BounceCall()
                     TextIgnore1.BackColor = Color.DarkRed
                     TextIgnore1.ForeColor = Color.Cornsilk
-                    BounceCall()
                 ElseIf strip(incomming) = strip(TextIgnore2.Text) Then
                     BounceCall()
                     TextIgnore2.BackColor = Color.DarkRed
