@@ -1,8 +1,7 @@
 ' Stand-in for the phone's Microsoft.WindowsMobile.Status, which this machine lacks. A call rings
 ' while incoming-call.txt exists in the working directory, its first line the caller's number;
 ' deleting the file ends the call. Changed is raised on the UI thread, from a Windows Forms timer,
-' each time the ringing state or the number changes. As on the phone, a SystemState that is
-' collected stops raising Changed.
+' each time the ringing state or the number changes.
 Namespace Microsoft.WindowsMobile.Status
 
     Public Enum SystemProperty
@@ -17,18 +16,12 @@ Namespace Microsoft.WindowsMobile.Status
 
     Public Class SystemState
         Private Const CallFile As String = "incoming-call.txt"
+        Private WithEvents Poll As New Timer With {.Interval = 100, .Enabled = True}
         Private LastState As String = False.ToString()
 
         Public Event Changed As ChangeEventHandler
 
         Public Sub New(ByVal watched As SystemProperty)
-            Dim watcher As New WeakReference(Me)
-            Dim poll As New Timer With {.Interval = 100}
-            AddHandler poll.Tick, Sub()
-                                      Dim state As SystemState = watcher.Target
-                                      If state Is Nothing Then poll.Dispose() Else state.Poll()
-                                  End Sub
-            poll.Start()
         End Sub
 
         Public Shared ReadOnly Property PhoneIncomingCall As Boolean
@@ -46,7 +39,7 @@ Namespace Microsoft.WindowsMobile.Status
             End Get
         End Property
 
-        Private Sub Poll()
+        Private Sub Poll_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Poll.Tick
             Dim state As String = PhoneIncomingCall & PhoneIncomingCallerNumber
             If state <> LastState Then
                 LastState = state

@@ -8,17 +8,19 @@ Imports Microsoft.WindowsMobile.Forms
 ''' </summary>
 Public Module Driver
     Public Folder As String
+    Public Current As CallBouncer.CallBouncer
     Public Messages As New List(Of String)
     Public ContactsOffered As New List(Of String)
     ''' <summary>The contact the chooser picks; -1 cancels.</summary>
     Public ContactToPick As Integer = -1
     Private WithEvents Closer As Timer
+    Private Const Hidden As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
 
     ''' <summary>
     ''' The 13 settings lines: six bounce numbers, five allowed numbers, the trial date and the
     ''' registration line.
     ''' </summary>
-    Function Settings(ByVal bounce As String(), ByVal allowed As String(), Optional ByVal trialDaysAgo As Integer = 0) As String()
+    Function Settings(ByVal bounce As String(), Optional ByVal allowed As String() = Nothing, Optional ByVal trialDaysAgo As Integer = 0) As String()
         ReDim Preserve bounce(5)
         ReDim Preserve allowed(4)
         Return bounce.Concat(allowed).Concat({CStr(Today.AddDays(-trialDaysAgo)), ""}).ToArray()
@@ -32,26 +34,31 @@ Public Module Driver
         Return Restart()
     End Function
 
-    ''' <summary>Starts the main form again on the same folder.</summary>
+    ''' <summary>Closes the last form and starts the main form again on the same folder.</summary>
     Function Restart() As CallBouncer.CallBouncer
+        If Current IsNot Nothing Then Finish()
         Messages.Clear()
         If Closer Is Nothing Then Closer = New Timer With {.Interval = 50, .Enabled = True}
-        Dim form As CallBouncer.CallBouncer = CallBouncer.My.MyProject.Forms.CallBouncer
-        form.SettingsPath = Folder
-        form.Show()
-        Return form
+        Current = CallBouncer.My.MyProject.Forms.CallBouncer
+        Current.SettingsPath = Folder
+        Current.Show()
+        Return Current
     End Function
 
-    ''' <summary>Closes the main form and lets its collected SystemState stop watching.</summary>
-    Sub Finish()
-        CallBouncer.My.MyProject.Forms.CallBouncer = Nothing
-        GC.Collect()
-        GC.WaitForPendingFinalizers()
-        Pump()
+    ''' <summary>
+    ''' Closes the main form. Mono keeps a closed form alive, and its SystemState with it, so that is
+    ''' unhooked too: it would go on bouncing calls into the next test's form.
+    ''' </summary>
+    Private Sub Finish()
+        For Each state As Object In GetType(CallBouncer.CallBouncer).GetField("StateNotificationList", Hidden).GetValue(Current)
+            state.GetType().GetField("ChangedEvent", Hidden).SetValue(state, Nothing)
+        Next
+        Current.Dispose()
     End Sub
 
+    ''' <summary>settings.txt's lines, an empty last line among them.</summary>
     Function SavedLines() As String()
-        Return IO.File.ReadAllLines(Folder & "settings.txt")
+        Return IO.File.ReadAllText(Folder & "settings.txt").Split({Environment.NewLine}, StringSplitOptions.None)
     End Function
 
     Sub Ring(ByVal number As String)
@@ -65,7 +72,7 @@ Public Module Driver
     End Sub
 
     Sub Click(ByVal link As LinkLabel)
-        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(link, {EventArgs.Empty})
+        GetType(Control).GetMethod("OnClick", Hidden).Invoke(link, {EventArgs.Empty})
     End Sub
 
     ''' <summary>Runs the message loop for half a second, long enough for the stand-in to see a call.</summary>
@@ -80,7 +87,7 @@ Public Module Driver
     Private Sub Closer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Closer.Tick
         For Each box As Form In Application.OpenForms.Cast(Of Form)().ToArray()
             If box.GetType().Name = "MessageBoxForm" Then
-                Messages.Add(box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(box))
+                Messages.Add(box.GetType().GetField("msgbox_text", Hidden).GetValue(box))
                 box.Close()
             ElseIf TypeOf box Is ChooseContactDialog AndAlso box.Visible Then
                 Dim list As ListBox = box.Controls.OfType(Of ListBox)().Single()
