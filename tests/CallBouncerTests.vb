@@ -1,5 +1,3 @@
-Imports System.Drawing
-
 ''' <summary>One test for each of the jobs in ../shared/JOBS.md, then the rules they rest on.</summary>
 <TestFixture>
 Public Class CallBouncerTests
