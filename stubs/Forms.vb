@@ -27,8 +27,9 @@ Namespace Microsoft.WindowsMobile.Forms
             If IO.File.Exists("contacts.txt") Then
                 For Each line As String In IO.File.ReadAllLines("contacts.txt")
                     Dim fields() As String = (line & ControlChars.Tab).Split(ControlChars.Tab)
-                    If fields(1).Trim() <> "" OrElse Array.IndexOf(RequiredProperties, ContactProperty.MobileTelephoneNumber) < 0 Then
-                        Contacts.Items.Add(New Contact With {.Name = fields(0), .MobileTelephoneNumber = fields(1).Trim()})
+                    Dim mobile As String = fields(1).Trim()
+                    If mobile <> "" OrElse Array.IndexOf(RequiredProperties, ContactProperty.MobileTelephoneNumber) < 0 Then
+                        Contacts.Items.Add(New Contact With {.Name = fields(0), .MobileTelephoneNumber = mobile})
                     End If
                 Next
             End If
