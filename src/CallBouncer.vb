@@ -180,9 +180,13 @@ Public Class CallBouncer
         TextIgnore6.ForeColor = Color.Black
         TextIgnore6.BackColor = Color.White
 
-        ' incomming must strip to digits that fit a Long, or CLng throws, for example when no
-        ' caller number is known. "5551234567" is logged as "(555)-123-4567".
-        BounceList = BounceList & CLng(strip(incomming)).ToString("(000)-000-0000") & Environment.NewLine
+        ' "5551234567" is logged as "(555)-123-4567", no caller number as "(000)-000-0000", and a
+        ' number that does not strip to digits, such as "Private", as it came.
+        If incomming Is Nothing Or IsNumeric(strip(incomming)) Then
+            BounceList = BounceList & CLng(strip(incomming)).ToString("(000)-000-0000") & Environment.NewLine
+        Else
+            BounceList = BounceList & incomming & Environment.NewLine
+        End If
         Txtlastbnc.Text = BounceList
 
     End Sub

@@ -49,8 +49,11 @@ Public Class CallBouncerTests
 
         Ring("5554443333")
         Click(form.lnkIgnore)
+        EndCall()
+        Ring("Private")
+        Click(form.lnkIgnore)
 
-        Assert.AreEqual("(555)-444-3333" & NL, form.Txtlastbnc.Text)
+        Assert.AreEqual("(555)-444-3333" & NL & "Private" & NL, form.Txtlastbnc.Text)
     End Sub
 
     <Test>
