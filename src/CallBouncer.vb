@@ -64,8 +64,8 @@ Public Class CallBouncer
 
             incomming = SystemState.PhoneIncomingCallerNumber
 
-            ' In Bounce All mode, a number on the allowed list leaves at once. Any other number is
-            ' bounced here and still goes on to the bounce-list check below.
+            ' In Bounce All mode, a number on the allowed list leaves at once. Any other number goes
+            ' on to the bounce-list check below, which bounces it once, in a slot or not.
             If (SystemState.PhoneIncomingCall And BounceAll) Then
                 If strip(incomming) = strip(Safe(0)) Then
                     Exit Sub
@@ -79,8 +79,6 @@ Public Class CallBouncer
                     Exit Sub
                 ElseIf strip(incomming) = strip(Safe(5)) Then
                     Exit Sub
-                Else : BounceCall()
-
                 End If
             End If
 
@@ -112,6 +110,8 @@ Public Class CallBouncer
                     BounceCall()
                     TextIgnore6.BackColor = Color.DarkRed
                     TextIgnore6.ForeColor = Color.Cornsilk
+                ElseIf BounceAll Then
+                    BounceCall()
                 End If
             End If
         End If

@@ -30,14 +30,17 @@ Public Class CallBouncerTests
 
     <Test>
     Public Sub BounceAllLetsOnlyAllowedNumbersRing()
-        Dim form = Start(Settings({}, {"5550001111"}))
+        Dim form = Start(Settings({"5556667777"}, {"5550001111"}))
 
         form.MNUBounceAll.PerformClick()
         Assert.AreEqual("Bounce All(On)", form.MNUBounceAll.Text)
         Ring("555-000-1111")
         EndCall()
         Ring("5552223333")
-        Assert.AreEqual("(555)-222-3333" & NL, form.Txtlastbnc.Text)
+        EndCall()
+        Ring("5556667777")
+        Assert.AreEqual("(555)-222-3333" & NL & "(555)-666-7777" & NL, form.Txtlastbnc.Text)
+        Assert.AreEqual(Color.DarkRed, form.TextIgnore1.BackColor)
 
         form.MNUBounceAll.PerformClick()
         Assert.AreEqual("Bounce All(Off)", form.MNUBounceAll.Text)
