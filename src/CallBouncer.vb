@@ -281,6 +281,8 @@ Public Class CallBouncer
         If ComboBox1.SelectedIndex > 0 Then
             AddFromContacts(ComboBox1.SelectedIndex)
         End If
+        ' Saved first, so that reading the file back keeps numbers typed in the other boxes.
+        SaveFile()
         ReadSettings()
         loadboxes()
         SaveFile()

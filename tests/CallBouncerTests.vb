@@ -71,8 +71,10 @@ Public Class CallBouncerTests
         Assert.AreEqual("(555)-222-3333", SavedLines()(2))
 
         ContactToPick = -1
+        form.TextIgnore1.Text = "5551112222"
         form.ComboBox1.SelectedIndex = 4
         Assert.AreEqual("Empty Slot", form.TextIgnore4.Text)
+        Assert.AreEqual("(555)-111-2222", form.TextIgnore1.Text)
         Assert.AreEqual("Empty Slot", SavedLines()(3))
     End Sub
 
