@@ -134,7 +134,7 @@ Public Class CallBouncer
     ''' Settings must be read before loadboxes copies the slot fields into the boxes, and before
     ''' CHECKDEMO uses DEMODATE and DEMO.
     ''' </summary>
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub CallBouncer_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         MonitorNotifications()
         ReadSettings()
 
@@ -197,7 +197,7 @@ Public Class CallBouncer
         Me.Close()
     End Sub
 
-    Private Sub LinkLabel1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lnkIgnore.Click
+    Private Sub lnkIgnore_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lnkIgnore.Click
         BounceCall()
     End Sub
 
@@ -291,7 +291,7 @@ Public Class CallBouncer
     ''' <summary>
     ''' SaveFile does not write BounceAll, so it is off again on each start.
     ''' </summary>
-    Private Sub MenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MNUBounceAll.Click
+    Private Sub MNUBounceAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MNUBounceAll.Click
         If BounceAll = False Then
             BounceAll = True
             MNUBounceAll.Text = "Bounce All(On)"
@@ -352,7 +352,7 @@ Public Class CallBouncer
 
     End Sub
 
-    Private Sub MenuItem3_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem3.Click
+    Private Sub MenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem3.Click
         SaveFile()
         Panel1.Visible = True
         Panel2.Visible = False
