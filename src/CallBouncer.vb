@@ -244,26 +244,26 @@ Public Class CallBouncer
     End Sub
 
     ''' <summary>
-    ''' sender is the slot number 1 to 6, taken from the combo index. Only contacts that have a
+    ''' slot is the bounce box, 1 to 6, taken from the combo index. Only contacts that have a
     ''' mobile number are offered.
     ''' </summary>
-    Private Sub AddFromContacts(ByVal sender As Integer)
+    Private Sub AddFromContacts(ByVal slot As Integer)
         Dim dlg As New ChooseContactDialog()
         dlg.RequiredProperties = New ContactProperty() {ContactProperty.MobileTelephoneNumber}
         Dim dlgResult As DialogResult = dlg.ShowDialog()
         If (dlgResult = DialogResult.OK) Then
 
-            If sender = 1 Then
+            If slot = 1 Then
                 TextIgnore1.Text = dlg.SelectedContact.MobileTelephoneNumber
-            ElseIf sender = 2 Then
+            ElseIf slot = 2 Then
                 TextIgnore2.Text = dlg.SelectedContact.MobileTelephoneNumber
-            ElseIf sender = 3 Then
+            ElseIf slot = 3 Then
                 textIgnore3.Text = dlg.SelectedContact.MobileTelephoneNumber
-            ElseIf sender = 4 Then
+            ElseIf slot = 4 Then
                 TextIgnore4.Text = dlg.SelectedContact.MobileTelephoneNumber
-            ElseIf sender = 5 Then
+            ElseIf slot = 5 Then
                 TextIgnore5.Text = dlg.SelectedContact.MobileTelephoneNumber
-            ElseIf sender = 6 Then
+            ElseIf slot = 6 Then
                 TextIgnore6.Text = dlg.SelectedContact.MobileTelephoneNumber
             End If
             SaveFile()
