@@ -206,17 +206,17 @@ Public Class CallBouncer
     ''' number, and ReadSettings strips both back to digits.
     ''' </summary>
     Private Sub SaveFile()
-        Dim writebox As String = TextIgnore1.Text.ToString() & Environment.NewLine & _
-        TextIgnore2.Text.ToString() & Environment.NewLine & _
-        textIgnore3.Text.ToString() & Environment.NewLine & _
-        TextIgnore4.Text.ToString() & Environment.NewLine & _
-        TextIgnore5.Text.ToString() & Environment.NewLine & _
-        TextIgnore6.Text.ToString() & Environment.NewLine & _
-        TextAllow.Text.ToString() & Environment.NewLine & _
-        TextAllow2.Text.ToString() & Environment.NewLine & _
-        TextAllow3.Text.ToString() & Environment.NewLine & _
-        TextAllow4.Text.ToString() & Environment.NewLine & _
-        TextAllow5.Text.ToString() & Environment.NewLine & _
+        Dim writebox As String = TextIgnore1.Text & Environment.NewLine & _
+        TextIgnore2.Text & Environment.NewLine & _
+        textIgnore3.Text & Environment.NewLine & _
+        TextIgnore4.Text & Environment.NewLine & _
+        TextIgnore5.Text & Environment.NewLine & _
+        TextIgnore6.Text & Environment.NewLine & _
+        TextAllow.Text & Environment.NewLine & _
+        TextAllow2.Text & Environment.NewLine & _
+        TextAllow3.Text & Environment.NewLine & _
+        TextAllow4.Text & Environment.NewLine & _
+        TextAllow5.Text & Environment.NewLine & _
         DEMODATE & Environment.NewLine & _
         DEMOSTRING
 
@@ -520,17 +520,17 @@ Public Class CallBouncer
             ingnore5 = "Empty Slot"
             ingnore6 = "Empty Slot"
 
-            Dim writebox As String = TextIgnore1.Text.ToString() & Environment.NewLine & _
-              TextIgnore2.Text.ToString() & Environment.NewLine & _
-              textIgnore3.Text.ToString() & Environment.NewLine & _
-              TextIgnore4.Text.ToString() & Environment.NewLine & _
-              TextIgnore5.Text.ToString() & Environment.NewLine & _
-              TextIgnore6.Text.ToString() & Environment.NewLine & _
-              TextAllow.Text.ToString() & Environment.NewLine & _
-              TextAllow2.Text.ToString() & Environment.NewLine & _
-              TextAllow3.Text.ToString() & Environment.NewLine & _
-              TextAllow4.Text.ToString() & Environment.NewLine & _
-              TextAllow5.Text.ToString() & Environment.NewLine & _
+            Dim writebox As String = TextIgnore1.Text & Environment.NewLine & _
+              TextIgnore2.Text & Environment.NewLine & _
+              textIgnore3.Text & Environment.NewLine & _
+              TextIgnore4.Text & Environment.NewLine & _
+              TextIgnore5.Text & Environment.NewLine & _
+              TextIgnore6.Text & Environment.NewLine & _
+              TextAllow.Text & Environment.NewLine & _
+              TextAllow2.Text & Environment.NewLine & _
+              TextAllow3.Text & Environment.NewLine & _
+              TextAllow4.Text & Environment.NewLine & _
+              TextAllow5.Text & Environment.NewLine & _
         DEMODATE & Environment.NewLine & _
         "*L!K?--#E@KKGG%^s;DDDx~TT"
 
