@@ -250,8 +250,7 @@ Public Class CallBouncer
     Private Sub AddFromContacts(ByVal slot As Integer)
         Dim dlg As New ChooseContactDialog()
         dlg.RequiredProperties = New ContactProperty() {ContactProperty.MobileTelephoneNumber}
-        Dim dlgResult As DialogResult = dlg.ShowDialog()
-        If (dlgResult = DialogResult.OK) Then
+        If (dlg.ShowDialog() = DialogResult.OK) Then
 
             If slot = 1 Then
                 TextIgnore1.Text = dlg.SelectedContact.MobileTelephoneNumber
