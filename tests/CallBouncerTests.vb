@@ -1,4 +1,4 @@
-''' <summary>One test for each of the jobs in ../shared/JOBS.md, then the rules they rest on.</summary>
+''' <summary>One test for each of CallBouncer's jobs, then the rules they rest on.</summary>
 <TestFixture>
 Public Class CallBouncerTests
     Private ReadOnly NL As String = Environment.NewLine
