@@ -280,9 +280,9 @@ Public Class CallBouncer
         If ComboBox1.SelectedIndex > 0 Then
             AddFromContacts(ComboBox1.SelectedIndex)
         End If
-        ' Saved first, so that reading the file back keeps numbers typed in the other boxes.
+        ' SaveFile reads the file back once it is written, so numbers typed in the other boxes
+        ' are kept.
         SaveFile()
-        ReadSettings()
         loadboxes()
         SaveFile()
     End Sub
